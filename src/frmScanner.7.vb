@@ -1,7 +1,7 @@
 Partial Public Class frmScanner
     Inherits System.Windows.Forms.Form
 
-    Private Delegate Sub ScanEventHandler(ByVal strAction As String) 'This code defines a delegate, ScanEventHandler, that can accept a String parameter
+    Public Delegate Sub ScanEventHandler(ByVal strAction As String) 'This code defines a delegate, ScanEventHandler, that can accept a String parameter
 
     'For displaying only
     Private Function ReturnFile(ByVal strPath As String) As String
