@@ -337,6 +337,8 @@ Partial Public Class frmScanner
                     Me.chkEnableStats.Enabled = True
                     ' Enable the exit menu item
                     Me.ExitToolStripMenuItem.Enabled = True
+                    ' There are results to clear now
+                    Me.ClearToolStripMenuItem.Enabled = True
                     ' Flushes the control changes above before returning to the caller.
                     Application.DoEvents()
                 ' The bar fills as mintFBValue / mintFBMax. For example, 120 of 500 shows 24
