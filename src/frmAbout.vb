@@ -107,7 +107,7 @@ Public Class frmAbout
         If File.Exists(My.Application.Info.DirectoryPath & "\EULA.txt") = True Then
 
             Try
-                Dim si As New ProcessStartInfo("notepad.exe", My.Application.Info.DirectoryPath & "\EULA.txt")
+                Dim si As New ProcessStartInfo("notepad.exe", Path.Combine(My.Application.Info.DirectoryPath, "EULA.txt"))
                 si.WindowStyle = ProcessWindowStyle.Normal
                 Start(si)
             Catch

@@ -447,7 +447,7 @@ Partial Public Class frmScanner
                 ' This inner Try separates a failure to start Notepad from other errors, so the
                 ' user gets a specific message.
                 Try
-                    Dim pciProcess As New ProcessStartInfo("notepad.exe", My.Application.Info.DirectoryPath & "\Path.log")
+                    Dim pciProcess As New ProcessStartInfo("notepad.exe", Path.Combine(My.Application.Info.DirectoryPath, "Path.log"))
                     pciProcess.WindowStyle = ProcessWindowStyle.Normal
                     Process.Start(pciProcess)
                 Catch ex As Exception

@@ -21,7 +21,7 @@ Partial Public Class frmScanner
                 Try
 
                     'Display the log file containing the currently checked paths
-                    psiLog = New ProcessStartInfo("notepad.exe", My.Application.Info.DirectoryPath & "\" & "Path.log")
+                    psiLog = New ProcessStartInfo("notepad.exe", Path.Combine(My.Application.Info.DirectoryPath, "Path.log"))
                     psiLog.WindowStyle = ProcessWindowStyle.Normal
                     ' Process.Start returns once Notepad is launched and does not wait for it to
                     ' close. A launch failure is reported by the inner Catch using the exception's
