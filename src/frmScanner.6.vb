@@ -334,8 +334,9 @@ Partial Public Class frmScanner
             Folders = FolderInfo.GetDirectories("*.*")
 
             'Get length of files with long file names
-            'and report errors, if any.
-            If (Folders.Length = 0) And (strFolder.LastIndexOf("\") = 2) And mblnScanDrive = True Or mblnScanFolder = True Then
+            'and report errors, if any. In folder mode only the selected folder's own files are
+            'read here; the loop below reads the files of each subfolder.
+            If (Folders.Length = 0) And (strFolder.LastIndexOf("\") = 2) And mblnScanDrive = True Or mblnScanFolder = True And strFolder = mstrSelectedFolder Then
 
                 Files = Directory.GetFiles(strFolder)
 
