@@ -35,6 +35,8 @@ Partial Public Class frmScanner
                 MessageBox.Show("You must be logged as a user with Administrator privilege" & _
                     "s to run this program. " & ControlChars.CrLf & Info.AppTitle & " will now close.", Info.AppTitle, _
                     MessageBoxButtons.OK, MessageBoxIcon.Information)
+                Me.Close()
+                Exit Sub
             End If
             ' Obtain the current program version and title
             strMajorVersion = Info.AppMajorVersion.ToString

@@ -39,6 +39,16 @@ Public Class ScannerTests
         Assert.Matches("^Ready: True +Type: Fixed +File System: \S+ +Total Space: [\d,]+ \w+ +Free Space: [\d,]+ \w+ +% Free: \d+% +Serial # [0-9A-F]{4}-[0-9A-F]{4}$", frm.txtDriveInfo.Text)
         Assert.Equal("Information for Current Volume:  (Drive Letter: /d2   Volume Label: /d2)", frm.lblVolumeInfo.Text)
         Assert.False(File.Exists(LogFile))
+        ' A user without administrator rights is warned, and the program closes.
+        Dim other As frmScanner = Nothing
+        Mono.Unix.Native.Syscall.seteuid(65534)
+        Try
+            Assert.Equal({"You must be logged as a user with Administrator privileges to run this program. " & vbCrLf & "LanraLia will now close."},
+                         Run(Sub() other = Open()))
+        Finally
+            Mono.Unix.Native.Syscall.seteuid(0)
+        End Try
+        Assert.True(other.IsDisposed)
     End Sub
 
     <Fact>
