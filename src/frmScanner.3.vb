@@ -353,13 +353,12 @@ Partial Public Class frmScanner
                         Me.prgFolders.Maximum = mintFBMax
                     End If
                     ' Check whether the current progress total is exceeded
-                    If Me.prgFolders.Value > mintFBMax Or Me.prgFolders.Value < 0 _
+                    If mintFBValue > mintFBMax Or mintFBValue < 0 _
                     Then
                         Me.prgFolders.Value = mintFBMax
                     Else
-                        ' mintFBValue must lie between the bar's Minimum and mintFBMax. A value
-                        ' outside that range makes the Value setter throw, which lands in the
-                        ' Catch.
+                        ' mintFBValue lies between 0 and mintFBMax here, so the Value setter
+                        ' accepts it.
                         Me.prgFolders.Value = mintFBValue
                     End If
                 Case "Current Path"

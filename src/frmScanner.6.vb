@@ -243,7 +243,9 @@ Partial Public Class frmScanner
 
                         RaiseEvent Scan("Count")
 
-                        If mintFolderCount <= SubFolders.Length Then
+                        ' The bar stops at its maximum when fewer folders were left out than the
+                        ' maximum allows for.
+                        If mintFolderCount <= mintFBMax Then
 
                             ' The event carries only a tag, so mstrRootFolder and mintFBValue are
                             ' assigned before "Progress" is raised.
