@@ -336,9 +336,10 @@ Partial Public Class frmScanner
             Folders = FolderInfo.GetDirectories("*.*")
 
             'Get length of files with long file names
-            'and report errors, if any. In folder mode only the selected folder's own files are
-            'read here; the loop below reads the files of each subfolder.
-            If (Folders.Length = 0) And (strFolder.LastIndexOf("\") = 2) And mblnScanDrive = True Or mblnScanFolder = True And strFolder = mstrSelectedFolder Then
+            'and report errors, if any. Only a top-level folder's own files (drive mode), or the
+            'selected folder's (folder mode), are read here; the loop below reads the files of
+            'each subfolder.
+            If (strFolder.LastIndexOf("\") = 2) And mblnScanDrive = True Or mblnScanFolder = True And strFolder = mstrSelectedFolder Then
 
                 Files = Directory.GetFiles(strFolder)
 
