@@ -116,7 +116,7 @@ Partial Class frmAbout
         'btnSysInfo
         '
         Me.btnSysInfo.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.btnSysInfo.DialogResult = System.Windows.Forms.DialogResult.OK
+        Me.btnSysInfo.DialogResult = System.Windows.Forms.DialogResult.None
         Me.btnSysInfo.FlatStyle = System.Windows.Forms.FlatStyle.System
         Me.btnSysInfo.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.btnSysInfo.ImeMode = System.Windows.Forms.ImeMode.NoControl

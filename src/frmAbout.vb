@@ -136,8 +136,7 @@ Public Class frmAbout
     End Sub
 
     ''' <summary>
-    ''' The button's DialogResult is OK, so when the form is shown modally this click also closes
-    ''' it.
+    ''' The button's DialogResult is None, so the dialog stays open while System Information runs.
     ''' </summary>
     Private Sub btnSysInfo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSysInfo.Click
         Dim Success As Boolean = True
