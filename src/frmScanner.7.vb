@@ -32,7 +32,7 @@ Partial Public Class frmScanner
         '2. Optionally, report every error
 
         Dim strCheck, strMax As String
-        Dim writer As System.IO.StreamWriter
+        Dim writer As System.IO.StreamWriter = Nothing
         Dim intResult As Integer
 
         strCheck = "Joliet"
@@ -77,6 +77,8 @@ Partial Public Class frmScanner
                                            "The system returned the following information:" & vbCrLf & _
                                            "Source: " & ex.Source & vbCrLf & _
                                            "Description: " & ex.Message, Info.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                ' A writer left open by a failed write is closed, so Path.log is not held open.
+                If writer IsNot Nothing Then writer.Close()
             End Try
         End If
 
