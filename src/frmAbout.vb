@@ -120,7 +120,7 @@ Public Class frmAbout
 
     End Sub
 
-    Private Sub llbSuport_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles llbSupport.LinkClicked
+    Private Sub llbSupport_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles llbSupport.LinkClicked
         System.Diagnostics.Process.Start("http://www.dradario.com")
     End Sub
 

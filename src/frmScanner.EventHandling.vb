@@ -26,7 +26,7 @@ Partial Public Class frmScanner
         'Start the default Internet page
         System.Diagnostics.Process.Start("http://www.sample-vendor.example")
     End Sub
-    Private Sub DriveScanner_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmScanner_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim strMajorVersion As String
         Dim strMinorVersion As String
         Try
@@ -169,7 +169,7 @@ Partial Public Class frmScanner
     ''' Closing fires before FormClosed, so the timer and picture are already disposed when that
     ''' handler runs. Nothing after this point may use them.
     ''' </summary>
-    Private Sub DriveScanner_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
+    Private Sub frmScanner_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
         ' Release resources taken by the application
         Me.aTimer.Dispose()
         ' Dispose of the drive picture

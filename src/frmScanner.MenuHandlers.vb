@@ -216,7 +216,7 @@ Partial Public Class frmScanner
             If Not EnableCheckingPathsToolStripMenuItem.Checked Then
                 EnableCheckingPathsToolStripMenuItem.Checked = True
                 ' chkEnable reacts only to Click, so setting Checked here does not run
-                ' chkEnable_CheckedChanged.
+                ' chkEnable_Click.
                 chkEnable.Checked = True
                 JolietToolStripMenuItem.Enabled = True
                 JolietToolStripMenuItem.Checked = False
@@ -470,11 +470,11 @@ Partial Public Class frmScanner
     End Sub
 
     ''' <summary>
-    ''' Despite its name, this handler is bound to Click, not CheckedChanged. Code that sets
-    ''' chkEnable.Checked therefore never runs it. With the default AutoCheck, Checked already holds
-    ''' the new state when Click is raised.
+    ''' This handler is bound to Click, not CheckedChanged, so code that sets chkEnable.Checked
+    ''' never runs it. With the default AutoCheck, Checked already holds the new state when Click is
+    ''' raised.
     ''' </summary>
-    Private Sub chkEnable_CheckedChanged(ByVal sender As System.Object, ByVal e As EventArgs) Handles chkEnable.Click
+    Private Sub chkEnable_Click(ByVal sender As System.Object, ByVal e As EventArgs) Handles chkEnable.Click
         Try
             If chkEnable.Checked Then
                 ' Setting a menu item's Checked raises no Click, so this does not loop back into

@@ -238,7 +238,7 @@ Partial Public Class frmScanner
 
     End Sub
 #End Region
-#Region " Sub Name: DisplayDriveFolderStatsItem_click "
+#Region " Sub Name: chkEnableStats_click "
     ''' <summary>
     ''' Checked is read as the box's new state, and the menu item, mblnEnableStats and the panel
     ''' height follow it. A height of 203 pixels shows the panel and 36 collapses it, a difference
@@ -266,7 +266,7 @@ Partial Public Class frmScanner
         End Try
     End Sub
 #End Region
-#Region " Sub Name: DisplayDriveFolderStats_click "
+#Region " Sub Name: DisplayDriveFolderStatisticsToolStripMenuItem_Click "
     Private Sub DisplayDriveFolderStatisticsToolStripMenuItem_Click(ByVal sender As System.Object, _
     ByVal e As System.EventArgs) Handles DisplayDriveFolderStatisticsToolStripMenuItem.Click
 
