@@ -28,7 +28,7 @@ Partial Public Class frmScanner
             Dim FolderInfo As DirectoryInfo
             Dim SubFolderInfo As DirectoryInfo
             Dim SubFolders() As DirectoryInfo
-            Dim Files As String
+            Dim FilePath As String
             Dim FileNames() As String
             Dim FileNameLength As Integer
             Dim Folder As String
@@ -47,7 +47,7 @@ Partial Public Class frmScanner
                 Root = ""
                 FolderInfo = Nothing
                 SubFolders = Nothing
-                Files = ""
+                FilePath = ""
                 SubFolderInfo = Nothing
                 FileNames = Nothing
                 Exit Sub
@@ -64,16 +64,16 @@ Partial Public Class frmScanner
 
                 'Get length of root files with long file names
                 'and report errors, if any.
-                For Each Files In FileNames
+                For Each FilePath In FileNames
 
                     ' Only the name is measured, not the full path: "C:\abc.txt" gives "abc.txt",
                     ' length 7. A name exactly mintAllowedLength long passes.
-                    Folder = Path.GetFileName(Files.ToString)
+                    Folder = Path.GetFileName(FilePath.ToString)
                     FileNameLength = Folder.Length
 
                     If FileNameLength > mintAllowedLength Then
 
-                        ReportError("File", FileNameLength, Files.ToString, Folder)
+                        ReportError("File", FileNameLength, FilePath.ToString, Folder)
 
                     End If
 
@@ -91,30 +91,30 @@ Partial Public Class frmScanner
                             ' a single category: a file that is Hidden and Compressed counts as
                             ' hidden only. mintTotalFiles goes up once per file on every path
                             ' except when reading the attributes throws.
-                            If (File.GetAttributes(Files) And (FileAttributes.Hidden Or FileAttributes.System Or FileAttributes.Compressed)) = (FileAttributes.Hidden Or FileAttributes.System Or FileAttributes.Compressed) Then
+                            If (File.GetAttributes(FilePath) And (FileAttributes.Hidden Or FileAttributes.System Or FileAttributes.Compressed)) = (FileAttributes.Hidden Or FileAttributes.System Or FileAttributes.Compressed) Then
 
                                 mintCompressedFiles += 1
                                 mintHiddenFiles += 1
                                 mintSystemFiles += 1
                                 mintTotalFiles += 1
 
-                            ElseIf (File.GetAttributes(Files) And (FileAttributes.Hidden Or FileAttributes.System)) = (FileAttributes.Hidden Or FileAttributes.System) Then
+                            ElseIf (File.GetAttributes(FilePath) And (FileAttributes.Hidden Or FileAttributes.System)) = (FileAttributes.Hidden Or FileAttributes.System) Then
 
                                 mintHiddenFiles += 1
                                 mintSystemFiles += 1
                                 mintTotalFiles += 1
 
-                            ElseIf (File.GetAttributes(Files) And FileAttributes.Hidden) = FileAttributes.Hidden Then
+                            ElseIf (File.GetAttributes(FilePath) And FileAttributes.Hidden) = FileAttributes.Hidden Then
 
                                 mintHiddenFiles += 1
                                 mintTotalFiles += 1
 
-                            ElseIf (File.GetAttributes(Files) And FileAttributes.System) = FileAttributes.System Then
+                            ElseIf (File.GetAttributes(FilePath) And FileAttributes.System) = FileAttributes.System Then
 
                                 mintSystemFiles += 1
                                 mintTotalFiles += 1
 
-                            ElseIf (File.GetAttributes(Files) And FileAttributes.Compressed) = FileAttributes.Compressed Then
+                            ElseIf (File.GetAttributes(FilePath) And FileAttributes.Compressed) = FileAttributes.Compressed Then
 
                                 mintCompressedFiles += 1
                                 mintTotalFiles += 1
@@ -640,32 +640,32 @@ Partial Public Class frmScanner
     ''' shows as "2 KB". Negative values, and fractions between 1023 and 1024, match no case and
     ''' give "".
     ''' </summary>
-    Private Function FormatBytes(ByVal lngBytes As Double) As String
+    Private Function FormatBytes(ByVal dblBytes As Double) As String
 
         ''''''''''''''''''''''''''''''''''''''''''''''''''''''
         'Purpose: This procedure converts bytes to a string  '
         '         in GB, MB, KB or bytes.                    '
         '                                                    '
-        'Inputs: lngBytes = bytes to convert.                '
+        'Inputs: dblBytes = bytes to convert.                '
         ''''''''''''''''''''''''''''''''''''''''''''''''''''''
 
         Dim lngResult As Long
 
         Try
 
-            Select Case lngBytes
+            Select Case dblBytes
 
                 Case Is >= 1073741824
-                    lngResult = lngBytes / 1073741824
+                    lngResult = dblBytes / 1073741824
                     Return FormatNumber(lngResult, 0) & " GB"
                 Case 1048576 To 1024 * 1048576 - 1
-                    lngResult = lngBytes / 1048576
+                    lngResult = dblBytes / 1048576
                     Return FormatNumber(lngResult, 0) & " MB"
                 Case 1024 To 1024 * 1024 - 1
-                    lngResult = lngBytes / 1024
+                    lngResult = dblBytes / 1024
                     Return FormatNumber(lngResult, 0) & " KB"
                 Case 0 To 1023
-                    lngResult = lngBytes
+                    lngResult = dblBytes
                     Return FormatNumber(lngResult, 0) & " bytes"
                 Case Else
                     Return ""
@@ -688,7 +688,7 @@ Partial Public Class frmScanner
         'Inputs: strDrive = drive to gather information on.              '
         ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
 
-        Dim lngTotal As String
+        Dim strPercentFree As String
         Dim di As DriveInfo
 
         Try
@@ -708,18 +708,18 @@ Partial Public Class frmScanner
 
                     ' Percent free from the byte counts: 25 GB free of 100 GB gives "25%". The
                     ' TotalSize test keeps a zero-size volume from dividing by zero.
-                    lngTotal = FormatNumber(CDbl(di.TotalFreeSpace) / CDbl(di.TotalSize) * 100, 0) & "%"
+                    strPercentFree = FormatNumber(CDbl(di.TotalFreeSpace) / CDbl(di.TotalSize) * 100, 0) & "%"
 
                 Else
 
-                    lngTotal = "0%"
+                    strPercentFree = "0%"
 
                 End If
 
                 ' Insert(4, "-") puts a dash after the fourth character of the serial text, so
                 ' "1A2B3C4D" becomes "1A2B-3C4D". A shorter string throws; the Catch shows the
                 ' error and the text box keeps its old content.
-                txtDriveInfo.Text = "Ready: " & di.IsReady.ToString & "     Type: " & di.DriveType.ToString & "     File System: " & di.DriveFormat & "     Total Space: " & FormatBytes(di.TotalSize) & "     Free Space: " & FormatBytes(di.TotalFreeSpace) & "     % Free: " & lngTotal & "     Serial # " & Info.GetVolumeSerialNumber(strDrive).Insert(4, "-")
+                txtDriveInfo.Text = "Ready: " & di.IsReady.ToString & "     Type: " & di.DriveType.ToString & "     File System: " & di.DriveFormat & "     Total Space: " & FormatBytes(di.TotalSize) & "     Free Space: " & FormatBytes(di.TotalFreeSpace) & "     % Free: " & strPercentFree & "     Serial # " & Info.GetVolumeSerialNumber(strDrive).Insert(4, "-")
 
                 If di.DriveType = DriveType.Network Then
 
