@@ -87,7 +87,7 @@ Public Class frmAbout
             End If
 
         Catch ex As Exception
-            MessageBox.Show(ex.Message.ToString, Info.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            MessageBox.Show(ex.Message, Info.AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
@@ -139,8 +139,6 @@ Public Class frmAbout
     ''' The button's DialogResult is None, so the dialog stays open while System Information runs.
     ''' </summary>
     Private Sub btnSysInfo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSysInfo.Click
-        Dim Success As Boolean = True
-
         Try
             Dim si As New ProcessStartInfo("msinfo32.exe")
             si.WindowStyle = ProcessWindowStyle.Normal

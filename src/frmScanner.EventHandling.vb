@@ -27,8 +27,6 @@ Partial Public Class frmScanner
         System.Diagnostics.Process.Start("http://www.sample-vendor.example")
     End Sub
     Private Sub frmScanner_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim strMajorVersion As String
-        Dim strMinorVersion As String
         Try
             ' Verify user is logged in as an Administrator
             If Info.UserIsAdministrator = False Then
@@ -38,13 +36,10 @@ Partial Public Class frmScanner
                 Me.Close()
                 Exit Sub
             End If
-            ' Obtain the current program version and title
-            strMajorVersion = Info.AppMajorVersion.ToString
-            strMinorVersion = Info.AppMinorVersion.ToString
             ' For example, major version 2 and minor version 1 give "<title> Version 2.1". The
             ' minor part is not padded.
-            Me.Text = Info.AppTitle & " Version " & strMajorVersion & "." & _
-                strMinorVersion
+            Me.Text = Info.AppTitle & " Version " & Info.AppMajorVersion & "." & _
+                Info.AppMinorVersion
 
             ' Must follow the Me.Text assignment, because the label copies the finished window
             ' title.
@@ -346,12 +341,8 @@ Partial Public Class frmScanner
                 ' The bar fills as mintFBValue / mintFBMax. For example, 120 of 500 shows 24
                 ' percent.
                 Case "Progress"
-                    ' Check whether the progress bar total value is exceeded
-                    If Me.prgFolders.Maximum > mintFBMax Then
-                        Me.prgFolders.Maximum = mintFBMax
-                    Else
-                        Me.prgFolders.Maximum = mintFBMax
-                    End If
+                    ' Set the progress bar total value
+                    Me.prgFolders.Maximum = mintFBMax
                     ' Check whether the current progress total is exceeded
                     If mintFBValue > mintFBMax Or mintFBValue < 0 _
                     Then
@@ -377,8 +368,7 @@ Partial Public Class frmScanner
                 ' allowed length
                 msgStopScan = MessageBox.Show("Path: " & """" & mstrCurrentPath & ControlChars.CrLf & _
                     ControlChars.CrLf & mstrCurrentPath & ControlChars.CrLf & ControlChars.CrLf & _
-                    "Exceeds the Windows allowed path length of " & _
-                    CType(255, String), Info.AppTitle, MessageBoxButtons.OKCancel, MessageBoxIcon.Warning)
+                    "Exceeds the Windows allowed path length of 255", Info.AppTitle, MessageBoxButtons.OKCancel, MessageBoxIcon.Warning)
                 ' If the cancel button is selected, stop the scan
                 If msgStopScan = DialogResult.Cancel Then StopScan() : Exit Sub
             End If

@@ -33,7 +33,7 @@ Partial Public Class frmScanner
 
         Dim strCheck, strMax As String
         Dim writer As System.IO.StreamWriter = Nothing
-        Dim intResult As Integer
+        Dim dlgResult As DialogResult
 
         strCheck = "Joliet"
         strMax = "64"
@@ -86,7 +86,7 @@ Partial Public Class frmScanner
         ' Logging happens first, so a violation the user cancels on is still in the log.
         If mblnDisplayPathViolations Then
             Try
-                intResult = MessageBox.Show(strType & ": " & strName & vbCrLf & vbCrLf & _
+                dlgResult = MessageBox.Show(strType & ": " & strName & vbCrLf & vbCrLf & _
                                             "Has a length of " & intLength.ToString & _
                                             " which exceeds the allowed length of " & strMax & _
                                             " characters for the " & strCheck & " file system." & vbCrLf & _
@@ -94,7 +94,7 @@ Partial Public Class frmScanner
                                              Info.AppTitle, MessageBoxButtons.OKCancel, MessageBoxIcon.Error)
 
                 ' Cancel ends the whole scan, not just this message; StopScan runs before leaving.
-                If intResult = Windows.Forms.DialogResult.Cancel Then
+                If dlgResult = Windows.Forms.DialogResult.Cancel Then
                     Call StopScan()
                     Exit Sub
                 End If

@@ -248,12 +248,10 @@ Partial Public Class frmScanner
     ByVal e As System.EventArgs) Handles chkEnableStats.Click
         Try
             If chkEnableStats.Checked = True Then
-                chkEnableStats.Checked = True
                 DisplayDriveFolderStatisticsToolStripMenuItem.Checked = True
                 mblnEnableStats = True
                 pnlDrvStats.Height = 203
             ElseIf chkEnableStats.Checked = False Then
-                chkEnableStats.Checked = False
                 DisplayDriveFolderStatisticsToolStripMenuItem.Checked = False
                 mblnEnableStats = False
                 pnlDrvStats.Height = 36

@@ -44,17 +44,9 @@ Partial Public Class frmScanner
             ' tests inside ScanFolder.
             If mblnCancel = True Then
 
-                Root = ""
-                FolderInfo = Nothing
-                SubFolders = Nothing
-                FilePath = ""
-                SubFolderInfo = Nothing
-                FileNames = Nothing
                 Exit Sub
 
             End If
-
-            Root = Path.GetPathRoot(strDrive)
 
             ' Root files are read, and the drive type looked up, only when strDrive is itself a
             ' root such as "C:\".
@@ -68,12 +60,12 @@ Partial Public Class frmScanner
 
                     ' Only the name is measured, not the full path: "C:\abc.txt" gives "abc.txt",
                     ' length 7. A name exactly mintAllowedLength long passes.
-                    Folder = Path.GetFileName(FilePath.ToString)
+                    Folder = Path.GetFileName(FilePath)
                     FileNameLength = Folder.Length
 
                     If FileNameLength > mintAllowedLength Then
 
-                        ReportError("File", FileNameLength, FilePath.ToString, Folder)
+                        ReportError("File", FileNameLength, FilePath, Folder)
 
                     End If
 
@@ -319,10 +311,6 @@ Partial Public Class frmScanner
 
         If mblnCancel = True Then
 
-            strFolder = ""
-            FilePath = ""
-            FileName = ""
-            Folder = ""
             Exit Sub
 
         End If
@@ -708,7 +696,7 @@ Partial Public Class frmScanner
 
                     ' Percent free from the byte counts: 25 GB free of 100 GB gives "25%". The
                     ' TotalSize test keeps a zero-size volume from dividing by zero.
-                    strPercentFree = FormatNumber(CDbl(di.TotalFreeSpace) / CDbl(di.TotalSize) * 100, 0) & "%"
+                    strPercentFree = FormatNumber(di.TotalFreeSpace / di.TotalSize * 100, 0) & "%"
 
                 Else
 
