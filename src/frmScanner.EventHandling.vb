@@ -1,15 +1,8 @@
 Imports System
 Imports System.IO
-Imports System.Runtime.InteropServices
-Imports System.Drawing.Bitmap
 Imports System.Drawing
 Imports System.ComponentModel
-Imports System.Drawing.Drawing2D
-Imports System.Drawing.Color
 Imports System.Windows.Forms
-Imports System.Drawing.Text
-Imports System.Drawing.Imaging
-Imports System.Management
 Imports System.Diagnostics
 
 Partial Public Class frmScanner

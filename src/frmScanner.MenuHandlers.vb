@@ -10,7 +10,6 @@ Option Infer Off
 
 Imports System.Diagnostics
 Imports System.IO
-Imports System.Runtime.InteropServices
 
 #End Region
 

@@ -3,10 +3,6 @@ Imports System.IO
 Partial Public Class frmScanner
     Inherits System.Windows.Forms.Form
 
-#Region " Windows Form Designer generated code "
-
-#End Region
-
 #Region " Procedures "
 
     ''' <summary>

@@ -1,6 +1,3 @@
-Imports System.Threading
-Imports System.Management
-
 Partial Public Class frmScanner
     Inherits System.Windows.Forms.Form
 
