@@ -31,8 +31,7 @@ Partial Public Class frmScanner
             End If
             ' For example, major version 2 and minor version 1 give "<title> Version 2.1". The
             ' minor part is not padded.
-            Me.Text = Info.AppTitle & " Version " & Info.AppMajorVersion & "." & _
-                Info.AppMinorVersion
+            Me.Text = Info.AppTitle & " Version " & Info.AppShortVersion
 
             ' Must follow the Me.Text assignment, because the label copies the finished window
             ' title.
